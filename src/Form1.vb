@@ -274,7 +274,7 @@ Public Class Form1
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         ' Copy takes only the selected text, so everything has to be selected first.
-        TextBox1.SelectAll() 'select all
+        TextBox1.Select(0, TextBox1.TextLength) 'select all
         TextBox1.Copy() 'copy to clip board
         TextBox1.Copy() 'copy to clip board twice to be safe
     End Sub
