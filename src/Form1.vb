@@ -279,6 +279,10 @@ Public Class Form1
         TextBox1.Copy() 'copy to clip board twice to be safe
     End Sub
 
+    Private Sub ToolStripStatusLabel1_Click(sender As Object, e As EventArgs) Handles ToolStripStatusLabel1.Click
+        Process.Start(ToolStripStatusLabel1.Text) 'open the web address in the default browser
+    End Sub
+
     Private Sub ComboBox1_SelectedValueChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedValueChanged
         ' Disables frequency entry first, so only the three known timer names turn it back on.
         If ComboBox1.SelectedItem <> "" Then
