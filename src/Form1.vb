@@ -322,9 +322,8 @@ Public Class Form1
         If TextBox2.Text = "" Then
             TextBox2.Text = Min
         End If
-        ' CDbl throws on non-numeric text. Button1 is enabled only while the value lies within Min
-        ' and Max inclusive.
-        If CDbl(TextBox2.Text) >= Min And CDbl(TextBox2.Text) <= Max Then
+        ' Button1 is enabled only while the text is a number within Min and Max inclusive.
+        If IsNumeric(TextBox2.Text) AndAlso CDbl(TextBox2.Text) >= Min AndAlso CDbl(TextBox2.Text) <= Max Then
             Button1.Enabled = True
         Else
             Button1.Enabled = False
@@ -334,9 +333,9 @@ Public Class Form1
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
 
         If TextBox2.Text <> "" Then 'if text box 2 is not empty continue
-            ' This handler checks only the upper bound of 100000 and that a timer is selected; it
-            ' does not read Min. It leaves Button1 as it is when the box is empty.
-            If CDbl(TextBox2.Text) <= 100000 And ComboBox1.SelectedItem <> "" Then
+            ' Checks the new timer's Min, the upper bound of 100000 and that a timer is selected.
+            ' It leaves Button1 as it is when the box is empty.
+            If IsNumeric(TextBox2.Text) AndAlso CDbl(TextBox2.Text) >= Min AndAlso CDbl(TextBox2.Text) <= 100000 And ComboBox1.SelectedItem <> "" Then
                 Button1.Enabled = True
             Else
                 Button1.Enabled = False

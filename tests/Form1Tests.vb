@@ -41,6 +41,13 @@ Public Class Form1Tests
             Find(form, "TextBox2").Text = ""
             Assert.Equal("61", Find(form, "TextBox2").Text)
             Assert.True(Find(form, "Button1").Enabled)
+            Find(form, "TextBox2").Text = "-"
+            Assert.False(Find(form, "Button1").Enabled)
+            Find(form, "ComboBox1").SelectedItem = "Timer1"
+            Assert.False(Find(form, "Button1").Enabled)
+            Find(form, "TextBox2").Text = "0"
+            Find(form, "ComboBox1").SelectedItem = "Timer2"
+            Assert.False(Find(form, "Button1").Enabled)
         End Using
     End Sub
 
@@ -58,15 +65,6 @@ Public Class Form1Tests
             Assert.Contains(compare, code)
             Assert.Contains(clockSelect, code)
             Assert.Contains("ISR(TIMER" & timer.Substring(5) & "_COMPA_vect){", code)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub RunBelowTheMinimumShowsTheError()
-        Using form = OpenForm()
-            Find(form, "ComboBox1").SelectedItem = "Timer0"
-            Find(form, "Button1").PerformClick()
-            Assert.Equal("Error!" & Environment.NewLine & "compare match register value to high" & Environment.NewLine & "Minimum frequency is 61 Hz", Find(form, "TextBox1").Text)
         End Using
     End Sub
 
