@@ -333,9 +333,9 @@ Public Class Form1
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
 
         If TextBox2.Text <> "" Then 'if text box 2 is not empty continue
-            ' Checks the new timer's Min, the upper bound of 100000 and that a timer is selected.
+            ' Checks the new timer's Min and Max and that a timer is selected.
             ' It leaves Button1 as it is when the box is empty.
-            If IsNumeric(TextBox2.Text) AndAlso CDbl(TextBox2.Text) >= Min AndAlso CDbl(TextBox2.Text) <= 100000 And ComboBox1.SelectedItem <> "" Then
+            If IsNumeric(TextBox2.Text) AndAlso CDbl(TextBox2.Text) >= Min AndAlso CDbl(TextBox2.Text) <= Max And ComboBox1.SelectedItem <> "" Then
                 Button1.Enabled = True
             Else
                 Button1.Enabled = False
